@@ -13,7 +13,7 @@ Public Module Funzioni
     Public SPEC_EMAIL As String = ""
     Public URL_SERVER As String = ""
     Public N_GIORNI_LOAD As Integer = 3
-    Public LAST_CHECK_PER_LISTE As Date = Now
+    Public LAST_CHECK_PER_LISTE As Date
     Public VERSIONE As String = GetType(Funzioni).Assembly.GetName().Version.ToString
     Public VERSIONE_NEW As String = ""
     Public NUOVA_VERSIONE As String = ""
@@ -299,7 +299,7 @@ Public Module Funzioni
             LOG("Messaggio " & item.SubItems(2).Text & " inviato al destinatario")
             MessageBox.Show("Il messaggio è stato inviato al destinatario.", "INVIO MESSAGGIO", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            MessageBox.Show("Non è stato possibile inviare il messaggio al destinatario.", "INVIO MESSAGGIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Non è stato possibile inviare il messaggio al destinatario.", "ATTENZIONE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
 
@@ -352,7 +352,7 @@ Public Module Funzioni
     Public Function SetColorFromTipo(ByVal Tipo As String) As Color
         Select Case Tipo
             Case "C" : Return Color.LightGreen
-            Case "W" : Return Color.White
+            Case "W" : Return Color.LightBlue
             Case "S" : Return Color.Yellow
             Case "HS" : Return Color.Orange
             Case "V" : Return Color.Red
