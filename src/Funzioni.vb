@@ -10,6 +10,7 @@ Public Module Funzioni
     Public AUTO_LOGIN As Boolean = False
     Public AUTO_CLOSE As Boolean = False
     Public DIS_ASSOP As Boolean = False
+    Public UNA_NOTIFICA As Boolean = False
     Public SPEC_EMAIL As String = ""
     Public URL_SERVER As String = ""
     Public N_GIORNI_LOAD As Integer = 3
@@ -24,6 +25,7 @@ Public Module Funzioni
     Public JsonObjCall As New Dictionary(Of String, String)
 
     Private Const CHIAVE_REG As String = "Software\GalveNia"
+    Private Annunciati As New List(Of String)
 
     Public Sub CreaReg(ByVal Chiave As String)
         Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Chiave).Close()
@@ -62,6 +64,7 @@ Public Module Funzioni
         AUTO_LOGIN = SetCheckBox_regEdit("AUTO_LOGIN")
         AUTO_CLOSE = SetCheckBox_regEdit("AUTO_CLOSE")
         DIS_ASSOP = SetCheckBox_regEdit("DIS_ASSOP")
+        UNA_NOTIFICA = SetCheckBox_regEdit("UNA_NOTIFICA")
         SPEC_EMAIL = LeggiReg("SPEC_EMAIL")
         URL_SERVER = LeggiReg("URL_SERVER")
         If URL_SERVER = "" Then URL_SERVER = "https://portal.example/"
@@ -262,6 +265,25 @@ Public Module Funzioni
         JsonObjCall.Add("days", N_GIORNI_LOAD)
         Dim result As Object = ChiamataJson("aristide/list_msg", JsonObjCall)
         If result IsNot Nothing Then GetResult(result, "aristide/list_msg", lvNonConformi, lvConformi)
+        If lvNonConformi IsNot Nothing Then AvvisaNuovi(lvNonConformi)
+    End Sub
+
+    ''' <summary>
+    ''' The tray balloon tells how many listed messages are dated after LAST_CHECK_PER_LISTE; with
+    ''' UNA_NOTIFICA a message is announced once only.
+    ''' </summary>
+    Private Sub AvvisaNuovi(ByVal Lista As ListView)
+        Dim nuovi As Integer = 0
+        For Each item As ListViewItem In Lista.Items
+            If Date.ParseExact(item.SubItems(3).Text, "yyyy-MM-dd HH:mm", Nothing) <= LAST_CHECK_PER_LISTE Then Continue For
+            If UNA_NOTIFICA And Annunciati.Contains(item.SubItems(2).Text) Then Continue For
+            Annunciati.Add(item.SubItems(2).Text)
+            nuovi += 1
+        Next
+        If nuovi = 0 Then Exit Sub
+        Main.Notify.BalloonTipTitle = Main.Notify.Text
+        Main.Notify.BalloonTipText = "Nuovi messaggi non conformi: " & nuovi
+        Main.Notify.ShowBalloonTip(5000)
     End Sub
 
     ''' <summary>

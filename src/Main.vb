@@ -24,6 +24,7 @@ Public Class Main
         ' GetParam runs before AUTO_LOGIN, UTENTE and TOKEN are read below. Keep it ahead of those
         ' checks.
         GetParam()
+        If LeggiReg("LAST_CHECK") <> "" Then LAST_CHECK_PER_LISTE = CDate(LeggiReg("LAST_CHECK"))
         ' Both a stored password and AUTO_LOGIN are needed to skip the login panel. And is not
         ' short-circuit, so the registry is read either way.
         If LeggiReg("PWD") <> "" And AUTO_LOGIN = True Then
@@ -61,6 +62,7 @@ Public Class Main
         ' The 3-day item is marked directly, without SetNumGiorni, so N_GIORNI_LOAD is not touched
         ' and no prompt appears at startup.
         GiorniToolStripMenuItem.Checked = True
+        TimerCheck.Start()
 
         ' The login-retry path below sleeps on the UI thread, so Load can block for about 3
         ' seconds: three CheckToken calls, 1 s apart.
@@ -721,7 +723,8 @@ Public Class Main
     ''' Each, so a separator or other item type added to that menu would throw InvalidCastException.
     ''' Above 3 days the user must answer Yes (default button is Cancel); any other answer resets to
     ''' 3 and calls itself with the 3-day item, which does not ask again, so the recursion is only
-    ''' one level deep.
+    ''' one level deep. The Non Conformi list is then loaded once with the chosen days, while
+    ''' operative.
     ''' </summary>
     Public Sub SetNumGiorni(ByVal VoceCheck As System.Windows.Forms.ToolStripMenuItem)
 
@@ -735,8 +738,10 @@ Public Class Main
             If MessageBox.Show("La selezione di intervalli di tempo superiori ai 3 giorni potrebbe rallentare il carimento delle liste." & vbNewLine & vbNewLine & "Continuare ?", "ATTENZIONE", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) <> Windows.Forms.DialogResult.Yes Then
                 N_GIORNI_LOAD = 3
                 SetNumGiorni(GiorniToolStripMenuItem)
+                Exit Sub
             End If
         End If
+        If OPERATIVO = True Then AggiornaElenchi("0,0,1,1,1,1", SPEC_EMAIL, lvElencoNonConformi, Nothing)
     End Sub
 
     

@@ -29,7 +29,7 @@ Public Class VerAdmin
 
         LOG("Aggiornamento programma da " & VERSIONE & " a " & VERSIONE_NEW & ", avvio processo.")
 
-        Dim url As String = "https://portal.example/public/aristide/aristide_client.new"
+        Dim url As String = URL_SERVER & "public/aristide/aristide_client.new"
         Dim out As String = Nothing
         Dim ore_start As Date
 

@@ -89,6 +89,21 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub Job05_ControlloTokenOgni5Minuti()
+        Accedi()
+        Assert.True(Principale.TimerCheck.Enabled)
+        Assert.Equal(300000, Principale.TimerCheck.Interval)
+        TOKEN = "scaduto"
+        Chiama(Principale, "TimerCheck_Tick_1")
+        Assert.False(OPERATIVO)
+        TOKEN = LeggiReg("TOKEN")
+        Principale.lvElencoNonConformi.Items.Clear()
+        Chiama(Principale, "TimerCheck_Tick_1")
+        Assert.True(OPERATIVO)
+        Assert.Equal(5, Principale.lvElencoNonConformi.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub Job06e07_ListeNonConformiEConformi()
         Accedi()
         Dim nc As ListView = Principale.lvElencoNonConformi
@@ -136,6 +151,21 @@ Public Class LavoriTests
         Risposta = DialogResult.No
         Principale.tsChiudiProg.PerformClick()
         Assert.Equal({"ATTENZIONE"}, Titoli)
+    End Sub
+
+    <Fact>
+    Public Sub Job08_GiorniDaCaricare()
+        Accedi()
+        Risposta = DialogResult.Yes
+        Principale.GiorniToolStripMenuItem2.PerformClick()
+        Assert.Equal({"3", "4", "5", "6", "7", "9"}, Colonna(Principale.lvElencoNonConformi, 2).OrderBy(Function(c) c).ToArray())
+        Assert.Equal({"ATTENZIONE"}, Titoli)
+        Risposta = DialogResult.No
+        Principale.GiorniToolStripMenuItem3.PerformClick()
+        Assert.Equal(3, N_GIORNI_LOAD)
+        Assert.True(Principale.GiorniToolStripMenuItem.Checked)
+        Assert.False(Principale.GiorniToolStripMenuItem3.Checked)
+        Assert.DoesNotContain("9", Colonna(Principale.lvElencoNonConformi, 2))
     End Sub
 
     <Fact>
@@ -309,6 +339,32 @@ Public Class LavoriTests
         frm.btnSALVA.PerformClick()
         Assert.Equal("", LeggiReg("SPEC_EMAIL"))
         Assert.Equal("", SPEC_EMAIL)
+    End Sub
+
+    <Fact>
+    Public Sub Job18_NuovaVersione()
+        Accedi()
+        Assert.True(Principale.tsChangelog.Visible)
+        Dim letti As New List(Of String)
+        Azione = Sub(f) letti.AddRange({CType(f, VerAdmin).lblNuovaVer.Text, CType(f, VerAdmin).lblChangeLog.Text})
+        Principale.tsChangelog.PerformClick()
+        Assert.Equal("VERSIONE 2.1.0.0", letti(0))
+        Assert.StartsWith("Avviso di nuova posta", letti(1))
+    End Sub
+
+    <Fact>
+    Public Sub Job20_AvvisoNuovaPosta()
+        ScriviReg("LAST_CHECK", Now.AddMinutes(-50))
+        Accedi()
+        Assert.Equal("Nuovi messaggi non conformi: 2", Principale.Notify.BalloonTipText)
+        Principale.Notify.BalloonTipText = ""
+        Principale.GiorniToolStripMenuItem.PerformClick()
+        Assert.Equal("Nuovi messaggi non conformi: 2", Principale.Notify.BalloonTipText)
+        Principale.Notify.BalloonTipText = ""
+        ScriviReg("UNA_NOTIFICA", "1")
+        GetParam()
+        Principale.GiorniToolStripMenuItem.PerformClick()
+        Assert.Equal("", Principale.Notify.BalloonTipText)
     End Sub
 
     <Fact>
