@@ -15,4 +15,4 @@ trap 'kill $server' EXIT
 sleep 2
 x=""; [ -n "$DISPLAY" ] || x="xvfb-run -a"
 MONO_IOMAP=all $x mono src/bin/Debug/net48/GalveNia.exe
-while pgrep -f "mono .*GalveNia.exe" >/dev/null; do sleep 1; done
+while pgrep -f "net48/GalveNia.exe" >/dev/null; do sleep 1; done
