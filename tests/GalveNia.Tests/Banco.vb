@@ -12,6 +12,7 @@ Public MustInherit Class Banco
     Protected Risposta As DialogResult = DialogResult.OK
     Protected Azione As Action(Of Form)
     Protected Titoli As New List(Of String)
+    Private Avviate As New List(Of Form)
     Private WithEvents Orologio As New Timer With {.Interval = 200}
 
     Public Sub New()
@@ -41,6 +42,7 @@ Public MustInherit Class Banco
     Protected Sub Avvia()
         GalveNia.My.MyProject.Forms.Main = Nothing
         OPERATIVO = False
+        Avviate.Add(Principale)
         Principale.Show()
         Application.DoEvents()
     End Sub
@@ -87,7 +89,7 @@ Public MustInherit Class Banco
     Public Sub Dispose() Implements IDisposable.Dispose
         Orologio.Stop()
         Server.Stop()
-        For Each aperta As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) Not TypeOf f Is Main).ToList()
+        For Each aperta As Form In Application.OpenForms.Cast(Of Form).Concat(Avviate).ToList()
             aperta.Dispose()
         Next
         GalveNia.My.MyProject.Forms.Main = Nothing

@@ -241,6 +241,35 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub ModificaListeRifiutataOSenzaConnessione()
+        Accedi()
+        Scegli(Principale.lvElencoNonConformi, "7")
+        Principale.cxDelBall.PerformClick()
+        Assert.Equal("S", Riga(Principale.lvElencoNonConformi, "7").SubItems(1).Text)
+        Assert.Empty(Titoli)
+        DIS_ASSOP = True
+        Scegli(Principale.lvElencoNonConformi, "7")
+        Principale.cxDelBall.PerformClick()
+        Assert.Equal({"ATTENZIONE"}, Titoli)
+        Principale.tsSconnetti.PerformClick()
+        Principale.cxDelBall.PerformClick()
+        Assert.Equal({"ATTENZIONE", "ATTENZIONE"}, Titoli)
+    End Sub
+
+    <Fact>
+    Public Sub ServerIrraggiungibile()
+        Server.Stop()
+        Avvia()
+        Principale.txtUser.Text = Utente
+        Principale.txtPassword.Text = Password
+        Principale.btnLogin.PerformClick()
+        Assert.False(OPERATIVO)
+        Assert.Equal(Color.LightCoral, Principale.txtPassword.BackColor)
+        Assert.Equal("", LeggiReg("TOKEN"))
+        Assert.Contains("Nessuna risposta da aristide/login", IO.File.ReadAllText(IO.Path.Combine(PathLog, Format(Now, "yyyyMMdd") & ".log")))
+    End Sub
+
+    <Fact>
     Public Sub Job13_DisiscrizioneNewsletter()
         Accedi()
         Scegli(Principale.lvElencoNonConformi, "4")
