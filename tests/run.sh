@@ -7,4 +7,4 @@ runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools
 dotnet build tests/GalveNia.Tests -nologo -v q
 export HOME=$(mktemp -d)
 mkdir -p "$HOME/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run"
-MONO_IOMAP=all xvfb-run -a mono "$runner" tests/GalveNia.Tests/bin/Debug/net48/GalveNia.Tests.dll -parallel none -noshadow
+MONO_IOMAP=all xvfb-run -a mono "$runner" tests/GalveNia.Tests/bin/Debug/net48/GalveNia.Tests.dll -parallel none -noshadow -appdomains denied

@@ -89,6 +89,10 @@ Public MustInherit Class Banco
     Public Sub Dispose() Implements IDisposable.Dispose
         Orologio.Stop()
         Server.Stop()
+        ' Hiding the tray icon first keeps Mono from reaching for the X display when it finalizes it.
+        For Each avviata As Main In Avviate
+            avviata.Notify.Visible = False
+        Next
         For Each aperta As Form In Application.OpenForms.Cast(Of Form).Concat(Avviate).ToList()
             aperta.Dispose()
         Next
