@@ -264,7 +264,7 @@ Public Module Funzioni
         JsonObjCall.Add("spec_email", spec_email)
         JsonObjCall.Add("days", N_GIORNI_LOAD)
         Dim result As Object = ChiamataJson("aristide/list_msg", JsonObjCall)
-        If result IsNot Nothing Then GetResult(result, "aristide/list_msg", lvNonConformi, lvConformi)
+        If result Is Nothing OrElse Not GetResult(result, "aristide/list_msg", lvNonConformi, lvConformi) Then Exit Sub
         If lvNonConformi IsNot Nothing Then AvvisaNuovi(lvNonConformi)
     End Sub
 
