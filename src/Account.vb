@@ -36,7 +36,7 @@ Public Class Account
             End If
         Else
             ScriviReg("RICORDA_PWD", "0")
-            ScriviReg("PWD", AES_Encrypt(Me.tbPassword.Text, PassP))
+            ScriviReg("PWD", "")
             ScriviReg("AUTO_LOGIN", "0")
         End If
 

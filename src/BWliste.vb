@@ -27,9 +27,6 @@ Public Class BWliste
                 Me.Cursor = Cursors.Default
             End If
             If lvCaselle.Items.Count > 0 Then
-                ' The catch-all entry is added only when the server returned at least one mailbox.
-                ' It is selected so the add buttons have a mailbox to read.
-                lvCaselle.Items.Insert(0, "Tutte le caselle").Selected = True
                 ' Each text is prepended with a comma after it. For example, A then B gives
                 ' "B,A,", and the last comma is cut to give "B,A".
                 For Each item In lvCaselle.Items
@@ -38,6 +35,10 @@ Public Class BWliste
                 ' This is safe because the list has at least one item here, so the string always
                 ' ends with a comma.
                 SearchValueCasella = SearchValueCasella.Substring(0, SearchValueCasella.Length - 1)
+                ' The catch-all entry is added only when the server returned at least one mailbox,
+                ' after the mailboxes sent to the server are taken. It is selected so the add
+                ' buttons have a mailbox to read.
+                lvCaselle.Items.Insert(0, "Tutte le caselle").Selected = True
             End If
         End If
 
@@ -76,9 +77,8 @@ Public Class BWliste
     End Sub
 
     ''' <summary>
-    ''' Selecting a mailbox also selects its rows in both lists. The context menu acts on lvBlack
-    ''' whenever it has any selection, so after this runs it targets the black list whenever that
-    ''' mailbox has black entries.
+    ''' Selecting a mailbox also selects its rows in both lists. The context menu acts on the list
+    ''' it was opened on.
     ''' </summary>
     Private Sub lvCaselle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvCaselle.SelectedIndexChanged
         ' The event also fires when the selection is cleared, so only a single selected mailbox is
@@ -150,24 +150,23 @@ Public Class BWliste
 
     Private Sub cxEliminaVoce_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cxEliminaVoce.Click
         Dim lvTarget As ListView
-        ' The black list takes precedence. The white list is used only when nothing is selected in
-        ' lvBlack, and WBID below repeats the same test.
-        If lvBlack.SelectedItems.Count > 0 Then lvTarget = lvBlack Else lvTarget = lvWhite
+        ' The menu acts on the list it was opened on, and WBID below repeats the same test.
+        If cxMenu.SourceControl Is lvBlack Then lvTarget = lvBlack Else lvTarget = lvWhite
         If lvTarget.SelectedItems.Count = 0 Then Exit Sub
         Dim CasellaSelezionata As String = lvTarget.SelectedItems(0).SubItems(1).Text
         Dim WBID As String
-        If lvBlack.SelectedItems.Count > 0 Then WBID = "2" Else WBID = "1"
+        If lvTarget Is lvBlack Then WBID = "2" Else WBID = "1"
         GestVoceWB(lvTarget, "2", CasellaSelezionata, lvTarget.SelectedItems(0).Text, WBID)
     End Sub
 
     Private Sub cxEliminaVoceAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cxEliminaVoceAll.Click
         Dim lvTarget As ListView
-        If lvBlack.SelectedItems.Count > 0 Then lvTarget = lvBlack Else lvTarget = lvWhite
+        If cxMenu.SourceControl Is lvBlack Then lvTarget = lvBlack Else lvTarget = lvWhite
         If lvTarget.SelectedItems.Count = 0 Then Exit Sub
         ' The empty mailbox sends the deletion for every mailbox instead of just the row's one.
         Dim CasellaSelezionata As String = ""
         Dim WBID As String
-        If lvBlack.SelectedItems.Count > 0 Then WBID = "2" Else WBID = "1"
+        If lvTarget Is lvBlack Then WBID = "2" Else WBID = "1"
         GestVoceWB(lvTarget, "2", CasellaSelezionata, lvTarget.SelectedItems(0).Text, WBID)
     End Sub
 
@@ -217,11 +216,11 @@ Public Class BWliste
 
     Private Sub AggiungiQuestaVocePerTutteLeMieCaselleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiungiQuestaVocePerTutteLeMieCaselleToolStripMenuItem.Click
         Dim lvTarget As ListView
-        If lvBlack.SelectedItems.Count > 0 Then lvTarget = lvBlack Else lvTarget = lvWhite
+        If cxMenu.SourceControl Is lvBlack Then lvTarget = lvBlack Else lvTarget = lvWhite
         If lvTarget.SelectedItems.Count = 0 Then Exit Sub
         Dim CasellaSelezionata As String = ""
         Dim WBID As String
-        If lvBlack.SelectedItems.Count > 0 Then WBID = "2" Else WBID = "1"
+        If lvTarget Is lvBlack Then WBID = "2" Else WBID = "1"
         GestVoceWB(lvTarget, "1", CasellaSelezionata, lvTarget.SelectedItems(0).Text, WBID)
     End Sub
 
@@ -250,8 +249,9 @@ Public Class BWliste
         If txtWadd.Text <> "" Then
             'Deve aggiungere le caselle
             Dim CasellaSelezionata As String = ""
-            ' This requires a selected mailbox. SelectedItems(0) throws when none is selected, and
-            ' MultiSelect is off, so there is at most one.
+            ' This requires a selected mailbox: with none selected nothing is added. MultiSelect is
+            ' off, so there is at most one.
+            If lvCaselle.SelectedItems.Count = 0 Then Exit Sub
             If lvCaselle.SelectedItems(0).Text = "Tutte le caselle" Then
                 CasellaSelezionata = ""
             Else
@@ -269,6 +269,7 @@ Public Class BWliste
             Dim CasellaSelezionata As String = ""
             ' Same rule as the white list: "Tutte le caselle" maps to an empty mailbox, meaning
             ' all of them.
+            If lvCaselle.SelectedItems.Count = 0 Then Exit Sub
             If lvCaselle.SelectedItems(0).Text = "Tutte le caselle" Then
                 CasellaSelezionata = ""
             Else

@@ -488,7 +488,7 @@ Public Class Main
                     ScriviReg("PWD", AES_Encrypt(txtPassword.Text, PassP))
                     ScriviReg("RICORDA_PWD", "1")
                 Else
-                    ScriviReg("PWD", AES_Encrypt(txtPassword.Text, PassP))
+                    ScriviReg("PWD", "")
                     ScriviReg("RICORDA_PWD", "0")
                 End If
                 If chkAutoStart.Checked = True Then

@@ -61,6 +61,11 @@ Public MustInherit Class Banco
         oggetto.GetType().GetMethod(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oggetto, {If(mittente, oggetto), If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Opens a list's context menu, as the user's right click (WM_CONTEXTMENU) does.</summary>
+    Protected Sub ApriMenu(ByVal lista As ListView)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {Message.Create(lista.Handle, &H7B, lista.Handle, IntPtr.Zero)})
+    End Sub
+
     ''' <summary>Clicks the row with that ID in one of Main's lists, as the user does.</summary>
     Protected Sub Scegli(ByVal lista As ListView, ByVal id As String)
         Principale.lvElencoNonConformi.SelectedItems.Clear()

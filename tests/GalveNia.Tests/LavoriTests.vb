@@ -41,7 +41,7 @@ Public Class LavoriTests
         Principale.chkAutoLogin.Checked = True
         Chiama(Principale, "txtPassword_KeyPress", New KeyPressEventArgs(ChrW(13)))
         Assert.NotEqual("", LeggiReg("TOKEN"))
-        Assert.Equal(Password, AES_Decrypt(LeggiReg("PWD"), PassP))
+        Assert.Equal("", LeggiReg("PWD"))
         Assert.Equal("1", LeggiReg("AUTO_LOGIN"))
         Assert.Equal("0", LeggiReg("RICORDA_PWD"))
         Assert.False(Principale.panLogin.Visible)
@@ -299,7 +299,7 @@ Public Class LavoriTests
         frm.chkRicordaPWD.Checked = False
         frm.btnOK.PerformClick()
         Assert.Equal(Utente, LeggiReg("UTENTE"))
-        Assert.Equal(Password, AES_Decrypt(LeggiReg("PWD"), PassP))
+        Assert.Equal("", LeggiReg("PWD"))
         Assert.Equal("0", LeggiReg("RICORDA_PWD"))
         Assert.Equal("0", LeggiReg("AUTO_LOGIN"))
         frm = New Account
@@ -416,13 +416,25 @@ Public Class LavoriTests
         Assert.Equal("commerciale@galvenia.test", nuova.SubItems(1).Text)
         frm.lvBlack.SelectedItems.Clear()
         nuova.Selected = True
+        ApriMenu(frm.lvBlack)
         frm.cxEliminaVoce.PerformClick()
         Assert.DoesNotContain("nuovo@spam.it", Colonna(frm.lvBlack, 0))
-        frm.lvBlack.SelectedItems.Clear()
-        frm.lvWhite.SelectedItems.Clear()
+        ' The menu opened on the white list acts on it, though the mailbox selected black rows too.
+        frm.lvCaselle.Items(1).Selected = True
+        ApriMenu(frm.lvWhite)
+        frm.cxEliminaVoce.PerformClick()
+        Assert.Equal({"cliente.it"}, Colonna(frm.lvWhite, 0))
+        Assert.Equal({"truffe.biz", "spammer@offerte.net"}, Colonna(frm.lvBlack, 0))
         frm.lvWhite.Items(0).Selected = True
         frm.AggiungiQuestaVocePerTutteLeMieCaselleToolStripMenuItem.PerformClick()
-        Assert.Equal({"commerciale@galvenia.test", Utente}, frm.lvWhite.Items.Cast(Of ListViewItem).Where(Function(i) i.Text = "partner@fornitore.it").Select(Function(i) i.SubItems(1).Text).OrderBy(Function(b) b).ToArray())
+        Assert.Equal({"commerciale@galvenia.test", Utente}, frm.lvWhite.Items.Cast(Of ListViewItem).Where(Function(i) i.Text = "cliente.it").Select(Function(i) i.SubItems(1).Text).OrderBy(Function(b) b).ToArray())
+        ' With no mailbox selected the add buttons add nothing.
+        frm.lvCaselle.SelectedItems.Clear()
+        frm.txtWadd.Text = "amico@nuovo.it"
+        frm.btnWAdd.PerformClick()
+        frm.txtBadd.Text = "nemico@nuovo.it"
+        frm.btnBAdd.PerformClick()
+        Assert.Equal(4, frm.lvWhite.Items.Count + frm.lvBlack.Items.Count)
         Assert.Empty(Titoli)
     End Sub
 
