@@ -1,11 +1,11 @@
 ''' <summary>
-''' One test a job of JOBS.md, through the forms and the module against the stand-in.
+''' What the user does through the forms and the module, against the stand-in.
 ''' </summary>
-Public Class LavoriTests
+Public Class MaschereTests
     Inherits Banco
 
     <Fact>
-    Public Sub Job01_AvvioMostraIlPannelloDiLogin()
+    Public Sub AvvioMostraIlPannelloDiLogin()
         Avvia()
         Assert.Equal(VERSIONE, LeggiReg("VERSIONE"))
         Assert.Equal(AppPath, LeggiReg("PROGRAM_PATH"))
@@ -24,7 +24,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job02_LoginDalPannello()
+    Public Sub LoginDalPannello()
         Avvia()
         Principale.btnLogin.PerformClick()
         Assert.Equal(Color.LightCoral, Principale.txtUser.BackColor)
@@ -51,7 +51,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job03_LoginAutomaticoAllAvvio()
+    Public Sub LoginAutomaticoAllAvvio()
         ScriviReg("UTENTE", Utente)
         ScriviReg("PWD", AES_Encrypt(Password, PassP))
         ScriviReg("AUTO_LOGIN", "1")
@@ -72,7 +72,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job04_ConnettiSconnetti()
+    Public Sub ConnettiSconnetti()
         Accedi()
         Principale.tsSconnetti.PerformClick()
         Assert.False(OPERATIVO)
@@ -89,7 +89,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job05_ControlloTokenOgni5Minuti()
+    Public Sub ControlloTokenOgni5Minuti()
         Accedi()
         Assert.True(Principale.TimerCheck.Enabled)
         Assert.Equal(300000, Principale.TimerCheck.Interval)
@@ -104,7 +104,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job06e07_ListeNonConformiEConformi()
+    Public Sub ListeNonConformiEConformi()
         Accedi()
         Dim nc As ListView = Principale.lvElencoNonConformi
         Assert.Equal({"3", "4", "5", "6", "7"}, Colonna(nc, 2).OrderBy(Function(c) c).ToArray())
@@ -119,7 +119,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job09e19_OrdinamentoEFinestra()
+    Public Sub OrdinamentoEFinestra()
         Accedi()
         Dim nc As ListView = Principale.lvElencoNonConformi
         Chiama(Principale, "lvElencoXConformi_ColumnClick", New ColumnClickEventArgs(3), nc)
@@ -154,7 +154,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job08_GiorniDaCaricare()
+    Public Sub GiorniDaCaricare()
         Accedi()
         Risposta = DialogResult.Yes
         Principale.GiorniToolStripMenuItem2.PerformClick()
@@ -169,7 +169,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job10_DettagliMessaggio()
+    Public Sub DettagliMessaggio()
         Accedi()
         Dim letti As New List(Of String)
         Azione = Sub(f)
@@ -190,7 +190,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job11_ConsegnaMessaggioTrattenuto()
+    Public Sub ConsegnaMessaggioTrattenuto()
         Accedi()
         Scegli(Principale.lvElencoNonConformi, "4")
         Principale.RispedisciMessaggioAlDestToolStripMenuItem.PerformClick()
@@ -210,7 +210,7 @@ Public Class LavoriTests
     End Function
 
     <Fact>
-    Public Sub Job12_ListeDalMessaggio()
+    Public Sub ListeDalMessaggio()
         Accedi()
         Dim nc As ListView = Principale.lvElencoNonConformi
         Dim attese As New Dictionary(Of String, String) From {
@@ -270,7 +270,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job13_DisiscrizioneNewsletter()
+    Public Sub DisiscrizioneNewsletter()
         Accedi()
         Scegli(Principale.lvElencoNonConformi, "4")
         Assert.False(Principale.cxDisNews.Enabled)
@@ -287,7 +287,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job14_Account()
+    Public Sub DatiAccount()
         Dim frm As New Account
         frm.Show()
         frm.tbUtente.Text = Utente
@@ -311,7 +311,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job15_Opzioni()
+    Public Sub SalvaOpzioni()
         Accedi()
         Dim frm As New Opzioni
         frm.Show()
@@ -338,7 +338,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job16_CaselleDaGestire()
+    Public Sub CaselleDaGestire()
         Dim frm As New Caselle
         frm.Show()
         Assert.Equal({"ATTENZIONE"}, Titoli)
@@ -371,7 +371,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job18_NuovaVersione()
+    Public Sub NuovaVersione()
         Accedi()
         Assert.True(Principale.tsChangelog.Visible)
         Dim letti As New List(Of String)
@@ -382,7 +382,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job20_AvvisoNuovaPosta()
+    Public Sub AvvisoNuovaPosta()
         ScriviReg("LAST_CHECK", Now.AddMinutes(-50))
         Accedi()
         Assert.Equal("Nuovi messaggi non conformi: 2", Principale.Notify.BalloonTipText)
@@ -397,7 +397,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job17_ListeWhiteBlack()
+    Public Sub ListeWhiteBlack()
         Accedi()
         Dim frm As New BWliste
         frm.Show()
