@@ -30,7 +30,6 @@ Public Class VerAdmin
         LOG("Aggiornamento programma da " & VERSIONE & " a " & VERSIONE_NEW & ", avvio processo.")
 
         Dim url As String = URL_SERVER & "public/aristide/aristide_client.new"
-        Dim out As String = Nothing
         Dim ore_start As Date
 
         LOG("Avvio download nuova versione")

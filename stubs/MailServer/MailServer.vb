@@ -168,8 +168,7 @@ Public Class Server
                 Dim entry As String = Field(c, "from_val")
                 Dim kind As String = Field(c, "WB")
                 Dim found As Boolean = False
-                For Each target In Targets(Field(c, "spec_email"))
-                    Dim box As String = target
+                For Each box As String In Targets(Field(c, "spec_email"))
                     Dim e = wb.FirstOrDefault(Function(x) x(0) = box AndAlso x(1) = entry AndAlso x(2) = kind)
                     If Field(c, "operation") = "1" Then
                         If e Is Nothing Then wb.Add({box, entry, kind})
