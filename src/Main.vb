@@ -80,9 +80,9 @@ Public Class Main
                     LOG("Token valido")
                     OPERATIVO = True
                     OperativoSet(True)
-                    Dim minvernex As String = ""
-                    If NUOVA_VERSIONE <> "" Then minvernex = "ATTENZIONE: è disponibile una nuova versione, la " & NUOVA_VERSIONE & vbNewLine
-                    Notify.ShowBalloonTip(2000, "ARISTIDE Security Mail System", VERSIONE & " è in esecuzione." & vbNewLine & minvernex & "Fai click su questa icona per aprire l'interfaccia", ToolTipIcon.Info)
+                    Dim RigaNuovaVersione As String = ""
+                    If NUOVA_VERSIONE <> "" Then RigaNuovaVersione = "ATTENZIONE: è disponibile una nuova versione, la " & NUOVA_VERSIONE & vbNewLine
+                    Notify.ShowBalloonTip(2000, "ARISTIDE Security Mail System", VERSIONE & " è in esecuzione." & vbNewLine & RigaNuovaVersione & "Fai click su questa icona per aprire l'interfaccia", ToolTipIcon.Info)
                 Else
                     LOG("Token non valido (Err LI905)")
                     ' The first retry comes only after a 1 s pause. The loop stops at the first
@@ -157,11 +157,11 @@ Public Class Main
         If lvElencoNonConformi.SelectedItems.Count > 0 Then
             ' possiamo accedere alla descrizione dell'elemento selezionato:
             If DIS_ASSOP = False Then
-                Dim WorB As String = lvElencoNonConformi.SelectedItems(0).SubItems(1).Text
+                Dim Classe As String = lvElencoNonConformi.SelectedItems(0).SubItems(1).Text
                 Dim DaNewsLetter As Boolean = lvElencoNonConformi.SelectedItems(0).SubItems(4).ForeColor = Color.Coral
 
                 setAllCx(False)
-                Select Case WorB
+                Select Case Classe
                     Case "V"
                         cxAddB.Enabled = True
                         cxAddBall.Enabled = True
@@ -272,11 +272,11 @@ Public Class Main
 
             ' possiamo accedere alla descrizione dell'elemento selezionato:
             If DIS_ASSOP = False Then
-                Dim WorB As String = lvElencoConformi.SelectedItems(0).SubItems(1).Text
+                Dim Classe As String = lvElencoConformi.SelectedItems(0).SubItems(1).Text
                 Dim DaNewsLetter As Boolean = lvElencoConformi.SelectedItems(0).SubItems(4).ForeColor = Color.Coral
 
                 setAllCx(False)
-                Select Case WorB
+                Select Case Classe
 
                     Case "W"
                         cxDelW.Enabled = True
